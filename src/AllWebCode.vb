@@ -13,6 +13,7 @@ Module AllWebCode
             Dim myResp As System.Net.HttpWebResponse = DirectCast(myReq.GetResponse(), System.Net.HttpWebResponse)
             Dim sr As New System.IO.StreamReader(myResp.GetResponseStream(), System.Text.Encoding.GetEncoding(Encode))
             Dim html As String = sr.ReadToEnd
+            myResp.Close()
             Return html
         Catch ex As Exception
             Console.WriteLine("GetHtml出现问题:{0},{1}", ex.Message, url)
