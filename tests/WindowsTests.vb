@@ -12,9 +12,6 @@ End Class
 Public Class WindowsTests
     Implements IClassFixture(Of SearchSiteFixture)
 
-    Public Sub New(ByVal fixture As SearchSiteFixture)
-    End Sub
-
     ''' <summary>Reaches the main window the way the start creates it.</summary>
     Private Class StartProbe
         Inherits MyApplication
@@ -62,7 +59,7 @@ Public Class WindowsTests
     Sub DoubleClickHandsOnlyAnAcceptedAddressToTheMainWindow()
         MyProject.Forms.Form1.TextBox1.Text = "before"
         Dim window As SoSoDouDan = Search("经典")
-        DoubleClickRow(window, 2)
+        DoubleClickRow(window, 2) ' its address holds "lid"
         Assert.True(window.IsDisposed)
         Assert.Equal("before", MyProject.Forms.Form1.TextBox1.Text)
         DoubleClickRow(Search("经典"), 0)
