@@ -10,11 +10,12 @@ Module AllWebCode
 
             Dim myReq As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(uri), System.Net.HttpWebRequest)
             myReq.Method = "GET"
-            Dim myResp As System.Net.HttpWebResponse = DirectCast(myReq.GetResponse(), System.Net.HttpWebResponse)
-            Dim sr As New System.IO.StreamReader(myResp.GetResponseStream(), System.Text.Encoding.GetEncoding(Encode))
-            Dim html As String = sr.ReadToEnd
-            myResp.Close()
-            Return html
+            Using myResp As System.Net.HttpWebResponse = DirectCast(myReq.GetResponse(), System.Net.HttpWebResponse)
+                Using sr As New System.IO.StreamReader(myResp.GetResponseStream(), System.Text.Encoding.GetEncoding(Encode))
+                    Dim html As String = sr.ReadToEnd
+                    Return html
+                End Using
+            End Using
         Catch ex As Exception
             Console.WriteLine("GetHtml出现问题:{0},{1}", ex.Message, url)
             Return "Wrong"

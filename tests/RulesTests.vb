@@ -21,6 +21,8 @@ Public Class ItudouTests
 End Class
 
 Public Class AllWebCodeTests
+    Implements IClassFixture(Of SearchSiteFixture)
+
     <Fact>
     Sub GetUrlCutsEachEntryOfTheRegion()
         Assert.Equal({"1", "2"}, DirectCast(GetUrl("<a>0</a>[<a>1</a><a>2</a>]<a>3</a>", "[", "<a>", "</a>", "]"), String()))
@@ -39,5 +41,13 @@ Public Class AllWebCodeTests
     <Fact>
     Sub GetHtmlSaysWrongForAnUnreachableAddress()
         Assert.Equal("Wrong", GetHtml("http://127.0.0.1:1/"))
+    End Sub
+
+    <Fact>
+    Sub GetHtmlReleasesAPageItCannotRead()
+        For attempt As Integer = 1 To 2
+            Assert.Equal("Wrong", GetHtml("http://so.tudou.com/psearch/Funny", "no-such-encoding"))
+        Next
+        Assert.Contains("Funny Cats", GetHtml("http://so.tudou.com/psearch/Funny"))
     End Sub
 End Class
