@@ -12,8 +12,7 @@ Module AllWebCode
             myReq.Method = "GET"
             Using myResp As System.Net.HttpWebResponse = DirectCast(myReq.GetResponse(), System.Net.HttpWebResponse)
                 Using sr As New System.IO.StreamReader(myResp.GetResponseStream(), System.Text.Encoding.GetEncoding(Encode))
-                    Dim html As String = sr.ReadToEnd
-                    Return html
+                    Return sr.ReadToEnd
                 End Using
             End Using
         Catch ex As Exception
