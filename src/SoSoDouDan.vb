@@ -43,7 +43,7 @@ Public Class SoSoDouDan
                 ListView1.Items.Add(itm)
             Next
         Catch
-            MsgBox("暂无此关键字相关豆单，请重新输入一个关键字", 0, "搜索失败")
+            MsgBox("暂无此关键字相关豆单，请重新输入一个关键字", MsgBoxStyle.OKOnly, "搜索失败")
         End Try
     End Sub
     Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.GotFocus
