@@ -92,7 +92,7 @@ Public Class SoSoDouDan
 
     End Sub
 
-    Private Sub HotDouDan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SoSoDouDan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListView1.Columns(0).Width = 221
         ListView1.Columns(1).Width = 75
         ListView1.Columns(2).Width = 106
@@ -100,7 +100,7 @@ Public Class SoSoDouDan
         MyClass.TopMost = True
     End Sub
 
-    Private Sub HotDouDan_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
+    Private Sub SoSoDouDan_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
 
     End Sub
 End Class
