@@ -4,7 +4,7 @@ Public Class SoSoDouDan
     ''' ListView row.
     ''' </summary>
     Dim doudanname() As String
-    Dim shoupinshu() As Integer
+    Dim shipinshu() As Integer
     Dim doudanurl() As String
     Dim cj() As String
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -22,23 +22,23 @@ Public Class SoSoDouDan
         hu = GetUrl(html, My.Resources.ddname1, My.Resources.ddnamex1, My.Resources.ddnamex2, My.Resources.ddname2)
         Try
             ' Erasing first keeps entries from a longer previous search from lingering.
-            Erase doudanname, shoupinshu, doudanurl, cj
+            Erase doudanname, shipinshu, doudanurl, cj
             ' Any failure in this block shows the "no playlists" message, including a Nothing
             ' result from GetUrl or a non-numeric video count at the Integer conversion.
             For i = 0 To UBound(hu)
                 ReDim Preserve doudanname(i)
-                ReDim Preserve shoupinshu(i)
+                ReDim Preserve shipinshu(i)
                 ReDim Preserve doudanurl(i)
                 ReDim Preserve cj(i)
                 doudanname(i) = GetKey(hu(i), My.Resources.doudanname1, My.Resources.doudanname2)
-                shoupinshu(i) = GetKey(hu(i), "视频数：", "</p>")
+                shipinshu(i) = GetKey(hu(i), "视频数：", "</p>")
                 doudanurl(i) = GetKey(hu(i), My.Resources.doudanurl1, My.Resources.doudanurl2)
                 cj(i) = GetKey(hu(i), My.Resources.doudancj1, My.Resources.doudancj2)
             Next
             Dim itm As ListViewItem
             For i = 0 To UBound(doudanname)
                 itm = New ListViewItem(doudanname(i))
-                itm.SubItems.Add(shoupinshu(i))
+                itm.SubItems.Add(shipinshu(i))
                 itm.SubItems.Add(cj(i))
                 ListView1.Items.Add(itm)
             Next
