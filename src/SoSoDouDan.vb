@@ -96,8 +96,8 @@ Public Class SoSoDouDan
         ListView1.Columns(0).Width = 221
         ListView1.Columns(1).Width = 75
         ListView1.Columns(2).Width = 106
-        MyClass.TopLevel = True
-        MyClass.TopMost = True
+        Me.TopLevel = True
+        Me.TopMost = True
     End Sub
 
     Private Sub SoSoDouDan_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
